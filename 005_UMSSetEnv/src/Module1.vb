@@ -1,0 +1,69 @@
+Option Strict Off
+Option Explicit On 
+Imports Microsoft.VisualBasic.Compatibility.VB6
+Module Module1
+	
+	Public fMainForm As frmUMSMain
+	
+	Public Declare Function GetProfileString Lib "kernel32" Alias "GetProfileStringA" (ByVal lpAppName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Integer) As Integer
+	
+	
+	
+	Sub Main()
+		
+		Dim fLoginForm As New frmLogin
+		Dim sAppPath As String
+		Dim nLength As Integer
+		
+		fLoginForm.ShowDialog()
+		
+		If (fLoginForm.OK = False) Then
+			
+			End
+			
+		End If
+		
+		fLoginForm.Close()
+		
+		fMainForm = New frmUMSMain
+		
+		' The API writes into this string, so it must already hold 1024 characters, matching
+		' nSize.
+		sAppPath = Space(1024)
+		
+		nLength = GetProfileString("OfficeServIPUMS", "AppPath", "C:\Program Files\Quavilor Electronics\OfficeServ IP-UMS\", sAppPath, 1024)
+		
+		' The API returns the count of characters copied, so Left drops the unused buffer padding.
+		fMainForm.AppPath = Left(sAppPath, nLength)
+		
+		System.Windows.Forms.Application.Run(fMainForm)
+		
+	End Sub
+	
+	
+	Sub LoadResStrings(ByRef frm As System.Windows.Forms.Form)
+		' A missing resource or non-numeric Tag skips just that statement, and the loop goes on.
+		On Error Resume Next
+		Dim ctl As System.Windows.Forms.Control
+		Dim fnt As Object
+		
+		frm.Text = LoadResString(CShort(frm.Tag))
+		
+		fnt = frm.Font
+		fnt.Name = LoadResString(20)
+		fnt.Size = CShort(LoadResString(21))
+		
+		For	Each ctl In frm.Controls
+			ctl.Font = fnt
+			
+			Select Case TypeName(ctl)
+				Case "Label"
+					ctl.Text = LoadResString(CShort(ctl.Tag))
+				Case "Menu"
+					ctl.Text = LoadResString(CShort(ctl.Text))
+			End Select
+		Next 
+		
+	End Sub
+	
+End Module
