@@ -8,6 +8,7 @@ namespace AxMSDBGrid
     using System.Windows.Forms;
     using MSDBGrid;
     using stdole;
+    using Font = System.Drawing.Font;
 
     /// <summary>
     /// The host creates the grid from this class id. DefaultEvent names the handler a designer

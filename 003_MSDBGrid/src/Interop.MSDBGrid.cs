@@ -777,6 +777,120 @@ namespace MSDBGrid
         short SplitContaining([InAttribute()]
         float X, [InAttribute()]
         float Y);
+
+        /// <summary>
+        /// AxDBGrid names no DispId for its Columns forwarder; 8 is the free id between the
+        /// properties it does name.
+        /// </summary>
+        [DispIdAttribute(8)]
+        [SpecialName()]
+        [MethodImplAttribute(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [return: MarshalAs(UnmanagedType.IDispatch)]
+        object get_Columns([InAttribute()]
+        [Optional()]
+        [MarshalAs(UnmanagedType.Struct)]
+        object Index);
+
+        [DispIdAttribute(1)]
+        bool AllowDelete { [DispIdAttribute(1)] get; [DispIdAttribute(1)] set; }
+        [DispIdAttribute(2)]
+        bool AllowAddNew { [DispIdAttribute(2)] get; [DispIdAttribute(2)] set; }
+        [DispIdAttribute(3)]
+        bool AllowRowSizing { [DispIdAttribute(3)] get; [DispIdAttribute(3)] set; }
+        [DispIdAttribute(4)]
+        bool AllowUpdate { [DispIdAttribute(4)] get; [DispIdAttribute(4)] set; }
+        [DispIdAttribute(-520)]
+        enumAppearanceConstants Appearance { [DispIdAttribute(-520)] get; [DispIdAttribute(-520)] set; }
+        [DispIdAttribute(-504)]
+        enumBorderStyleConstants BorderStyle { [DispIdAttribute(-504)] get; [DispIdAttribute(-504)] set; }
+        [DispIdAttribute(5)]
+        object Bookmark { [DispIdAttribute(5)] get; [DispIdAttribute(5)] set; }
+        [DispIdAttribute(6)]
+        short Col { [DispIdAttribute(6)] get; [DispIdAttribute(6)] set; }
+        [DispIdAttribute(7)]
+        bool ColumnHeaders { [DispIdAttribute(7)] get; [DispIdAttribute(7)] set; }
+        [DispIdAttribute(72)]
+        bool CurrentCellVisible { [DispIdAttribute(72)] get; [DispIdAttribute(72)] set; }
+        [DispIdAttribute(64)]
+        bool CurrentCellModified { [DispIdAttribute(64)] get; [DispIdAttribute(64)] set; }
+        [DispIdAttribute(70)]
+        bool DataChanged { [DispIdAttribute(70)] get; [DispIdAttribute(70)] set; }
+        [DispIdAttribute(37)]
+        enumDataModeConstants DataMode { [DispIdAttribute(37)] get; [DispIdAttribute(37)] set; }
+        [DispIdAttribute(9)]
+        ICursor DataSource { [DispIdAttribute(9)] get; [DispIdAttribute(9)] set; }
+        [DispIdAttribute(10)]
+        float DefColWidth { [DispIdAttribute(10)] get; [DispIdAttribute(10)] set; }
+        [DispIdAttribute(63)]
+        bool EditActive { [DispIdAttribute(63)] get; [DispIdAttribute(63)] set; }
+        [DispIdAttribute(-514)]
+        bool Enabled { [DispIdAttribute(-514)] get; [DispIdAttribute(-514)] set; }
+        [DispIdAttribute(22)]
+        object FirstRow { [DispIdAttribute(22)] get; [DispIdAttribute(22)] set; }
+        [DispIdAttribute(11)]
+        stdole.IFontDisp HeadFont { [DispIdAttribute(11)] get; [DispIdAttribute(11)] set; }
+        [DispIdAttribute(12)]
+        float HeadLines { [DispIdAttribute(12)] get; [DispIdAttribute(12)] set; }
+        [DispIdAttribute(-515)]
+        int hWnd { [DispIdAttribute(-515)] get; }
+        [DispIdAttribute(40)]
+        int hWndEditor { [DispIdAttribute(40)] get; }
+        [DispIdAttribute(74)]
+        bool MarqueeUnique { [DispIdAttribute(74)] get; [DispIdAttribute(74)] set; }
+        [DispIdAttribute(75)]
+        enumMarqueeStyleConstants MarqueeStyle { [DispIdAttribute(75)] get; [DispIdAttribute(75)] set; }
+        [DispIdAttribute(13)]
+        bool RecordSelectors { [DispIdAttribute(13)] get; [DispIdAttribute(13)] set; }
+        [DispIdAttribute(14)]
+        short Row { [DispIdAttribute(14)] get; [DispIdAttribute(14)] set; }
+        [DispIdAttribute(15)]
+        enumDividerStyleConstants RowDividerStyle { [DispIdAttribute(15)] get; [DispIdAttribute(15)] set; }
+        [DispIdAttribute(16)]
+        float RowHeight { [DispIdAttribute(16)] get; [DispIdAttribute(16)] set; }
+        [DispIdAttribute(32)]
+        enumScrollBarsConstants ScrollBars { [DispIdAttribute(32)] get; [DispIdAttribute(32)] set; }
+        [DispIdAttribute(65)]
+        int SelLength { [DispIdAttribute(65)] get; [DispIdAttribute(65)] set; }
+        [DispIdAttribute(66)]
+        int SelStart { [DispIdAttribute(66)] get; [DispIdAttribute(66)] set; }
+        [DispIdAttribute(67)]
+        string SelText { [DispIdAttribute(67)] get; [DispIdAttribute(67)] set; }
+        [DispIdAttribute(17)]
+        short SelStartCol { [DispIdAttribute(17)] get; [DispIdAttribute(17)] set; }
+        [DispIdAttribute(18)]
+        short SelEndCol { [DispIdAttribute(18)] get; [DispIdAttribute(18)] set; }
+        [DispIdAttribute(43)]
+        short Split { [DispIdAttribute(43)] get; [DispIdAttribute(43)] set; }
+        [DispIdAttribute(33)]
+        short VisibleCols { [DispIdAttribute(33)] get; }
+        [DispIdAttribute(19)]
+        short VisibleRows { [DispIdAttribute(19)] get; }
+        [DispIdAttribute(-501)]
+        uint BackColor { [DispIdAttribute(-501)] get; [DispIdAttribute(-501)] set; }
+        [DispIdAttribute(-513)]
+        uint ForeColor { [DispIdAttribute(-513)] get; [DispIdAttribute(-513)] set; }
+        [DispIdAttribute(-518)]
+        string Caption { [DispIdAttribute(-518)] get; [DispIdAttribute(-518)] set; }
+        [DispIdAttribute(-512)]
+        stdole.IFontDisp Font { [DispIdAttribute(-512)] get; [DispIdAttribute(-512)] set; }
+        [DispIdAttribute(23)]
+        short LeftCol { [DispIdAttribute(23)] get; [DispIdAttribute(23)] set; }
+        [DispIdAttribute(47)]
+        bool AllowArrows { [DispIdAttribute(47)] get; [DispIdAttribute(47)] set; }
+        [DispIdAttribute(49)]
+        bool TabAcrossSplits { [DispIdAttribute(49)] get; [DispIdAttribute(49)] set; }
+        [DispIdAttribute(50)]
+        enumTabActionConstants TabAction { [DispIdAttribute(50)] get; [DispIdAttribute(50)] set; }
+        [DispIdAttribute(51)]
+        bool WrapCellPointer { [DispIdAttribute(51)] get; [DispIdAttribute(51)] set; }
+        [DispIdAttribute(81)]
+        int ApproxCount { [DispIdAttribute(81)] get; [DispIdAttribute(81)] set; }
+        [DispIdAttribute(82)]
+        string ErrorText { [DispIdAttribute(82)] get; }
+        [DispIdAttribute(84)]
+        enumAddNewModeConstants AddNewMode { [DispIdAttribute(84)] get; }
+        [DispIdAttribute(0)]
+        string Text { [DispIdAttribute(0)] get; [DispIdAttribute(0)] set; }
     }
 
     /// <summary>

@@ -234,123 +234,93 @@ namespace MSDBGrid
     /// attributes must stay identical to that method, including ref for in/out arguments, or values
     /// written by handlers are not returned.
     /// </summary>
-    [TypeLibType(16)]
     [ComVisible(false)]
     public delegate void DBGridEvents_AfterColEditEventHandler([In] short ColIndex);
     
     [ComVisible(false)]
-    [TypeLibType(16)]
     public delegate void DBGridEvents_AfterColUpdateEventHandler(short ColIndex);
     
-    [TypeLibType(16)]
     [ComVisible(false)]
     public delegate void DBGridEvents_AfterDeleteEventHandler();
     
     [ComVisible(false)]
-    [TypeLibType(16)]
     public delegate void DBGridEvents_AfterInsertEventHandler();
     
-    [TypeLibType(16)]
     [ComVisible(false)]
     public delegate void DBGridEvents_AfterUpdateEventHandler();
     
-    [TypeLibType(16)]
     [ComVisible(false)]
     public delegate void DBGridEvents_BeforeColEditEventHandler([In] short ColIndex, [In] short KeyAscii, [In] [Out] ref short Cancel);
     
     [ComVisible(false)]
-    [TypeLibType(16)]
     public delegate void DBGridEvents_BeforeColUpdateEventHandler(short ColIndex, [MarshalAs(UnmanagedType.Struct)] [In] [Out] ref object OldValue, [In] [Out] ref short Cancel);
     
     [ComVisible(false)]
-    [TypeLibType(16)]
     public delegate void DBGridEvents_BeforeDeleteEventHandler([In] [Out] ref short Cancel);
     
-    [TypeLibType(16)]
     [ComVisible(false)]
     public delegate void DBGridEvents_BeforeInsertEventHandler([In] [Out] ref short Cancel);
     
-    [TypeLibType(16)]
     [ComVisible(false)]
     public delegate void DBGridEvents_BeforeUpdateEventHandler([In] [Out] ref short Cancel);
     
-    [TypeLibType(16)]
     [ComVisible(false)]
     public delegate void DBGridEvents_ButtonClickEventHandler([In] short ColIndex);
     
-    [TypeLibType(16)]
     [ComVisible(false)]
     public delegate void DBGridEvents_ChangeEventHandler();
     
-    [TypeLibType(16)]
     [ComVisible(false)]
     public delegate void DBGridEvents_ClickEventHandler();
     
-    [TypeLibType(16)]
     [ComVisible(false)]
     public delegate void DBGridEvents_ColEditEventHandler([In] short ColIndex);
     
-    [TypeLibType(16)]
     [ComVisible(false)]
     public delegate void DBGridEvents_ColResizeEventHandler(short ColIndex, [In] [Out] ref short Cancel);
     
     [ComVisible(false)]
-    [TypeLibType(16)]
     public delegate void DBGridEvents_DblClickEventHandler();
     
     [ComVisible(false)]
-    [TypeLibType(16)]
     public delegate void DBGridEvents_ErrorEventHandler(short DataError, [In] [Out] ref short Response);
     
-    [TypeLibType(16)]
     [ComVisible(false)]
     public delegate void DBGridEvents_HeadClickEventHandler(short ColIndex);
     
-    [TypeLibType(16)]
     [ComVisible(false)]
     public delegate void DBGridEvents_KeyDownEventHandler([In] [Out] ref short KeyCode, short Shift);
     
     [ComVisible(false)]
-    [TypeLibType(16)]
     public delegate void DBGridEvents_KeyPressEventHandler([In] [Out] ref short KeyAscii);
     
-    [TypeLibType(16)]
     [ComVisible(false)]
     public delegate void DBGridEvents_KeyUpEventHandler([In] [Out] ref short KeyCode, short Shift);
     
-    [TypeLibType(16)]
     [ComVisible(false)]
     public delegate void DBGridEvents_MouseDownEventHandler(short Button, short Shift, [ComAliasName("stdole.OLE_XPOS_PIXELS")] int X, [ComAliasName("stdole.OLE_YPOS_PIXELS")] int Y);
     
-    [TypeLibType(16)]
     [ComVisible(false)]
     public delegate void DBGridEvents_MouseMoveEventHandler(short Button, short Shift, [ComAliasName("stdole.OLE_XPOS_PIXELS")] int X, [ComAliasName("stdole.OLE_YPOS_PIXELS")] int Y);
     
-    [TypeLibType(16)]
     [ComVisible(false)]
     public delegate void DBGridEvents_MouseUpEventHandler(short Button, short Shift, [ComAliasName("stdole.OLE_XPOS_PIXELS")] int X, [ComAliasName("stdole.OLE_YPOS_PIXELS")] int Y);
     
-    [TypeLibType(16)]
     [ComVisible(false)]
     public delegate void DBGridEvents_OnAddNewEventHandler();
     
-    [TypeLibType(16)]
     [ComVisible(false)]
     public delegate void DBGridEvents_RowColChangeEventHandler([MarshalAs(UnmanagedType.Struct)] [In] [Out] ref object LastRow, short LastCol);
     
-    [TypeLibType(16)]
     [ComVisible(false)]
     public delegate void DBGridEvents_RowResizeEventHandler([In] [Out] ref short Cancel);
     
     [ComVisible(false)]
-    [TypeLibType(16)]
     public delegate void DBGridEvents_ScrollEventHandler([In] [Out] ref short Cancel);
     
-    [TypeLibType(16)]
     [ComVisible(false)]
     public delegate void DBGridEvents_SelChangeEventHandler([In] [Out] ref short Cancel);
     
-    [TypeLibType(16)]
     [ComVisible(false)]
     public delegate void DBGridEvents_SplitChangeEventHandler();
     
@@ -358,26 +328,21 @@ namespace MSDBGrid
     /// NewRowBookmark is in/out; the handler stores the bookmark of the added row in it.
     /// </summary>
     [ComVisible(false)]
-    [TypeLibType(16)]
     public delegate void DBGridEvents_UnboundAddDataEventHandler([MarshalAs(UnmanagedType.Interface)] RowBuffer RowBuf, [MarshalAs(UnmanagedType.Struct)] [In] [Out] ref object NewRowBookmark);
     
     [ComVisible(false)]
-    [TypeLibType(16)]
     public delegate void DBGridEvents_UnboundDeleteRowEventHandler([In] [MarshalAs(UnmanagedType.Struct)] ref object Bookmark);
     
     /// <summary>
     /// StartLocation and NewLocation are variant bookmarks passed by reference, matching the sink
     /// method above.
     /// </summary>
-    [TypeLibType(16)]
     [ComVisible(false)]
     public delegate void DBGridEvents_UnboundGetRelativeBookmarkEventHandler([In] [MarshalAs(UnmanagedType.Struct)] ref object StartLocation, [In] int OffSet, [In] [MarshalAs(UnmanagedType.Struct)] ref object NewLocation, [In] ref int ApproximatePosition);
     
-    [TypeLibType(16)]
     [ComVisible(false)]
     public delegate void DBGridEvents_UnboundReadDataEventHandler([MarshalAs(UnmanagedType.Interface)] RowBuffer RowBuf, [MarshalAs(UnmanagedType.Struct)] [In] ref object StartLocation, [In] bool ReadPriorRows);
     
-    [TypeLibType(16)]
     [ComVisible(false)]
     public delegate void DBGridEvents_UnboundWriteDataEventHandler([MarshalAs(UnmanagedType.Interface)] RowBuffer RowBuf, [In] [MarshalAs(UnmanagedType.Struct)] ref object WriteLocation);
     
