@@ -7,6 +7,22 @@ Module Module1
 	
 	Public Declare Function GetProfileString Lib "kernel32" Alias "GetProfileStringA" (ByVal lpAppName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Integer) As Integer
 	
+	' The server product's coder: mode &H0 encodes, &H1 decodes; returns the length written.
+	Public Declare Function ums_endec_rsa Lib "ums_endec" (ByVal nMode As Integer, ByVal lpSrc As String, ByVal lpDest As System.Text.StringBuilder) As Integer
+	
+	Public Declare Function LogonUserA Lib "advapi32" (ByVal lpszUsername As String, ByVal lpszDomain As String, ByVal lpszPassword As String, ByVal dwLogonType As Integer, ByVal dwLogonProvider As Integer, ByRef phToken As IntPtr) As Integer
+	
+	' The dotted address as one number, a*16777216 + b*65536 + c*256 + d, as text for the SQL
+	' it is joined into.
+	Function MkIP2Long(ByVal sIP As String) As String
+		Dim parts() As String = Split(sIP, ".")
+		Return CStr(((CLng(parts(0)) * 256 + CLng(parts(1))) * 256 + CLng(parts(2))) * 256 + CLng(parts(3)))
+	End Function
+	
+	Function GetTheComputerName() As String
+		Return System.Environment.MachineName
+	End Function
+	
 	
 	
 	Sub Main()

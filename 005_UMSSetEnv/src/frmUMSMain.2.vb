@@ -9,7 +9,7 @@ Partial Friend Class frmUMSMain
 	Inherits System.Windows.Forms.Form
 	
 	
-    Private Sub SSTab1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SSTab1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SSTab1.SelectedIndexChanged
         ' These names must match the Case labels below and the lines stored in the language file
         ' exactly. A stored name that differs is neither removed from this list nor given voices.
         Dim English() As String = New String() {"American-English", "British-English", "Australian-English", "Indian-English", "Mexican-Spanish", "Castilian-Spanish", "French", "Canadian-French", "Netherlands-Dutch","Belgian-Dutch", "Portuguese", "Brazilian-Portuguese", "Hong Kong-Cantonese", "Mandarin-Chinese", "German", "Italian", "Danish", "Swedish", "Norwegian", "Polish", "Russian", "Japanese", "Korean", "Basque"}
@@ -398,7 +398,7 @@ Partial Friend Class frmUMSMain
         Next
     End Sub
 
-    Private Sub CBLangSave_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub CBLangSave_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CBLangSave.Click
         Dim value, value1, value2 As Integer
         Dim sql As String
 

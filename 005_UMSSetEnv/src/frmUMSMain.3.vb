@@ -27,7 +27,7 @@ Partial Friend Class frmUMSMain
 	Public WithEvents _SSTab1_TabPage1 As System.Windows.Forms.TabPage
 	Public WithEvents TbUDPport As System.Windows.Forms.TextBox
 
-	Private Sub Command1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub Command1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command1.Click
 		' Checks the licence count before adding TTS language from the list
 		Dim TotalTTSLang As Integer
 		Dim LstLnglAddcnt As Integer
@@ -52,7 +52,7 @@ Partial Friend Class frmUMSMain
 		End If
 	End Sub
 
-	Private Sub Command2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub Command2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command2.Click
 		Dim iDx As Integer
 
 		iDx = ListLang2.SelectedIndices.Count
@@ -65,7 +65,7 @@ Partial Friend Class frmUMSMain
 		Next
 	End Sub
 
-	Private Sub ListLang2_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub ListLang2_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListLang2.DoubleClick
 		Dim iDx As Integer
 		Dim bData As String
 
@@ -79,7 +79,7 @@ Partial Friend Class frmUMSMain
 		ListLang2.Items.Remove(bData)
 	End Sub
 
-	Private Sub Listlang1_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub Listlang1_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Listlang1.DoubleClick
 		Dim iDx As Integer
 		Dim bData As String
 
@@ -103,7 +103,7 @@ Partial Friend Class frmUMSMain
 		Listlang1.Items.Remove(bData)
 	End Sub
 
-	Private Sub Command8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub Command8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command8.Click
 		Dim iDx As Integer
 
 		iDx = ListVoice1.Items.Count
@@ -121,7 +121,7 @@ Partial Friend Class frmUMSMain
 		End If
 	End Sub
 
-	Private Sub Command7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub Command7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command7.Click
 		Dim iDx As Integer
 
 		iDx = ListVoice2.Items.Count
@@ -143,7 +143,7 @@ Partial Friend Class frmUMSMain
 		Next
 	End Sub
 
-	Private Sub ListVoice2_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub ListVoice2_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListVoice2.DoubleClick
 		Dim iDx As Integer
 
 		iDx = ListVoice2.Items.Count
@@ -166,7 +166,7 @@ Partial Friend Class frmUMSMain
 		Next
 	End Sub
 
-	Private Sub ListVoice1_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub ListVoice1_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListVoice1.DoubleClick
 		Dim iDx As Integer
 		Dim bData As String
 
@@ -184,7 +184,7 @@ Partial Friend Class frmUMSMain
 		End If
 	End Sub
 
-	Private Sub BTDefault_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub BTDefault_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTDefault.Click
 		Dim iDx As Integer = ListVoice2.SelectedIndex
 		If iDx < 0 Then Exit Sub
 
@@ -314,7 +314,7 @@ Partial Friend Class frmUMSMain
 	End Sub
 
 
-	Private Sub CBMcpSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub CBMcpSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBMcpSave.Click
 		Dim mRes As Microsoft.VisualBasic.MsgBoxResult
 		Dim sUmssIns As String
 		Dim LongIP As String
@@ -480,7 +480,7 @@ Partial Friend Class frmUMSMain
 		Cursor.Current = Cursors.Default
 	End Sub
 
-	Private Sub CBSavePwd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub CBSavePwd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBSavePwd.Click
 		Dim bFileE As Boolean
 		Dim objReader As System.IO.StreamReader
 		Dim objWriter As System.IO.StreamWriter

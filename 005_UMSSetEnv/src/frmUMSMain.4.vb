@@ -20,7 +20,7 @@ Partial Friend Class frmUMSMain
     Public WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents RBCreate As System.Windows.Forms.RadioButton
 
-    Private Sub CBVoiceSave_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CBVoiceSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBVoiceSave.Click
         Dim str As String
         Dim language As String
         Dim voice As String
@@ -155,7 +155,7 @@ Partial Friend Class frmUMSMain
 
     End Sub
 
-    Private Sub CBdbExe_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CBdbExe_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBdbExe.Click
         Dim result As Integer
         Dim frmLogin As New frmLogin
         Dim dlg As New FrmDlg
@@ -314,7 +314,7 @@ Partial Friend Class frmUMSMain
 
         ' Date and time parts are not zero-padded, and two backups in the same second get the same
         ' name.
-        FileName = "IPUMSBAK_" & Month(Now) & "_" & Day(Now) & "_" & _
+        FileName = "IPUMSBAK_" & Month(Now) & "_" & DateAndTime.Day(Now) & "_" & _
             Year(Now) & "_" & Hour(Now) & "_" & Minute(Now) & "_" & Second(Now) & ".bkp"
         backupLocation = "C:\temp\" & FileName
 

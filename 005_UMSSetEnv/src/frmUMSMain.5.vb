@@ -9,7 +9,7 @@ Partial Friend Class frmUMSMain
 	Inherits System.Windows.Forms.Form
 	Public sTimer As Integer
 	Public gExitCount As Integer
-	Dim LOGON32_LOGON_INTERACTIVE As Integer
+	Dim LOGON32_LOGON_INTERACTIVE As Integer = 2
 
 	Public WithEvents CBInsert As System.Windows.Forms.Button
 	Friend WithEvents _SSTab1_TabPage4 As System.Windows.Forms.TabPage
@@ -49,7 +49,7 @@ Partial Friend Class frmUMSMain
 		sqlCon.Password = "DB_PASSWORD"
 		srv = New Server(sqlCon)
 		' The time fields are not zero-padded, so month 3, day 7 gives "3_7".
-		sBkupName = "IPUMS_" & Month(Now) & "_" & Day(Now) & "_" & Year(Now) & "_" & Hour(Now) & "_" & Minute(Now) & "_" & Second(Now) & ".bkp"
+		sBkupName = "IPUMS_" & Month(Now) & "_" & DateAndTime.Day(Now) & "_" & Year(Now) & "_" & Hour(Now) & "_" & Minute(Now) & "_" & Second(Now) & ".bkp"
 		' The backup file is written by SQL Server on localhost first, then moved into the
 		' application's backup folder.
 		sDataBackupFileFrom = "C:\temp\" & sBkupName
@@ -112,7 +112,7 @@ Partial Friend Class frmUMSMain
 
 		End Try
 	End Sub
-	Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtMCP.Click
 		Dim i As Integer
 		Dim iRet As MsgBoxResult
 		If BtMCP.Text = "Start" Then
@@ -182,23 +182,23 @@ Partial Friend Class frmUMSMain
 		End If
 	End Sub
 
-	Private Sub txtLicenseValue_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub txtLicenseValue_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLicenseValue.TextChanged
 		CBInsert.Enabled = True
 	End Sub
 
-	Private Sub TxtNodeID_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub TxtNodeID_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtNodeID.TextChanged
 		CBMcpSave.Enabled = True
 	End Sub
 
-	Private Sub TxtMCPIP_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub TxtMCPIP_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtMCPIP.TextChanged
 		CBMcpSave.Enabled = True
 	End Sub
 
-	Private Sub TxtUMSIP_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub TxtUMSIP_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtUMSIP.TextChanged
 		CBMcpSave.Enabled = True
 	End Sub
 
-	Private Sub ListLang2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub ListLang2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListLang2.SelectedIndexChanged
 	End Sub
 
 
@@ -207,7 +207,7 @@ Partial Friend Class frmUMSMain
 	''' 0, stages 2 and 3 tick items 1 and 2, and stage 4 ticks item 3 and ends polling. Other
 	''' values are ignored. The list must hold at least four items.
 	''' </summary>
-	Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
 
 		Dim s As String
 		Dim szActionCommand As String
@@ -265,21 +265,21 @@ Partial Friend Class frmUMSMain
 
 	End Sub
 
-	Private Sub Button1_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub Button1_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 		Me.Close()
 	End Sub
 
-	Private Sub frmUMSMain_Closing(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs)
+	Private Sub frmUMSMain_Closing(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
 		If MessageBox.Show("Do you want to close the application?", "Close Application", MessageBoxButtons.YesNo) = DialogResult.No Then
 			e.Cancel = True
 		End If
 	End Sub
 
-	Private Sub GroupBox3_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub GroupBox3_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupBox3.Enter
 
 	End Sub
 
-	Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTSaveEmailAccount.Click
 		Dim ClsIni As New ClsIniFile(AppPath & "\ums\bin\system.dat")
 		Dim sEncString As String
 		Dim pDestString As New StringBuilder(1024)
@@ -314,11 +314,11 @@ Partial Friend Class frmUMSMain
 		MsgBox("Windows logon information has been saved successfully.", MsgBoxStyle.Information, "Information")
 	End Sub
 
-	Private Sub _SSTab1_TabPage0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub _SSTab1_TabPage0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _SSTab1_TabPage0.Click
 
 	End Sub
 
-	Private Sub ButtonLANSetting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub ButtonLANSetting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonLANSetting.Click
 		Dim ClsIni As New ClsIniFile(AppPath & "\ums\bin\system.dat")
 		Dim useProxy As Boolean
 		Dim proxyaddr As String
@@ -370,7 +370,7 @@ Partial Friend Class frmUMSMain
 		MsgBox("Lan&Security information has been saved successfully.", MsgBoxStyle.Information, "Information")
 	End Sub
 
-	Private Sub btUMS_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub btUMS_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btUMS.Click
 		Dim i As Integer
 		Dim iRet As MsgBoxResult
 		If btUMS.Text = "Start" Then
@@ -412,7 +412,7 @@ Partial Friend Class frmUMSMain
 		End If
 	End Sub
 
-	Private Sub ButtonCheckWinInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub ButtonCheckWinInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCheckWinInfo.Click
 		Dim ret As Long
 		Dim retToken As IntPtr
 		Dim email As String
@@ -438,7 +438,7 @@ Partial Friend Class frmUMSMain
 
 	End Sub
 
-	Private Sub ButtonTestWebDAV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub ButtonTestWebDAV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonTestWebDAV.Click
 		Dim frm As frmCheckExchange
 		Dim ret As Integer
 		Dim useSSL As Integer
@@ -547,7 +547,7 @@ Partial Friend Class frmUMSMain
 		Return sb.ToString()
 	End Function
 
-	Private Sub TbUDPport_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub TbUDPport_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TbUDPport.TextChanged
 		CBMcpSave.Enabled = True
 	End Sub
 
@@ -555,7 +555,7 @@ Partial Friend Class frmUMSMain
 	''' The timer is paused while showstatus runs and restarted afterwards, so the next interval
 	''' counts from the end of this work.
 	''' </summary>
-	Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
 		Timer2.Enabled = False
 		showstatus()
 		gExitCount = gExitCount + 1
@@ -568,7 +568,7 @@ Partial Friend Class frmUMSMain
 		Timer2.Enabled = True
 	End Sub
 
-	Private Sub ChkWebDav_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub ChkWebDav_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChkWebDav.CheckedChanged
 
 		' The logon and LAN groups can be edited only while WebDAV is enabled.
 		GroupBox3.Enabled = ChkWebDav.Checked
@@ -576,7 +576,7 @@ Partial Friend Class frmUMSMain
 
 	End Sub
 
-	Private Sub ChkWebDav_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub ChkWebDav_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChkWebDav.Click
 		Dim ClsIni As New ClsIniFile(AppPath & "\ums\bin\system.dat")
 		' WEBDAV is saved as soon as the box is clicked, without waiting for any Save button.
 		If ChkWebDav.Checked Then
@@ -590,13 +590,13 @@ Partial Friend Class frmUMSMain
 
 	End Sub
 
-	Private Sub CheckBoxUseProxy_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub CheckBoxUseProxy_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxUseProxy.CheckedChanged
 		TextBoxProxyAddr.Enabled = CheckBoxUseProxy.Checked
 	End Sub
 
-	Private Sub CHKFBA_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub CHKFBA_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CHKFBA.CheckedChanged
 	End Sub
 
-	Private Sub frmUMSMain_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub frmUMSMain_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.MouseLeave
 	End Sub
 End Class
