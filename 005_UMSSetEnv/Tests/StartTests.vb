@@ -1,4 +1,6 @@
 ' The start: the login dialog, then the main window (run with the host that setup.sh lays out).
+' The forms share one host (run/), so the tests run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 Public Class StartTests
 
     Friend Shared ReadOnly AppPath As String = Path.Combine(Environment.GetEnvironmentVariable("RUN_DIR"), "app") & "/"
