@@ -22,9 +22,14 @@ Namespace System.Management
             ServiceName = name
         End Sub
 
+        ''' <summary>A file of the service's in SERVICES_DIR: its .state, .start or .stop.</summary>
+        Friend Shared Function ServiceFile(ByVal name As String, ByVal ending As String) As String
+            Return Path.Combine(Environment.GetEnvironmentVariable("SERVICES_DIR"), name & ending)
+        End Function
+
         Protected ReadOnly Property StateFile() As String
             Get
-                Return Path.Combine(Environment.GetEnvironmentVariable("SERVICES_DIR"), ServiceName & ".state")
+                Return ServiceFile(ServiceName, ".state")
             End Get
         End Property
 
@@ -62,7 +67,7 @@ Namespace System.Management
             End Select
             If CStr(Item("State")) = newState Then Return Nothing
             File.WriteAllText(StateFile, newState)
-            script = Path.Combine(Environment.GetEnvironmentVariable("SERVICES_DIR"), ServiceName & script)
+            script = ServiceFile(ServiceName, script)
             If File.Exists(script) Then Diagnostics.Process.Start("/bin/sh", """" & script & """")
             Return Nothing
         End Function
@@ -81,7 +86,7 @@ Namespace System.Management
         Public Function [Get]() As Collections.Generic.List(Of ManagementObject)
             Dim found As New Collections.Generic.List(Of ManagementObject)
             Dim m As Match = Regex.Match(query, "FROM\s+Win32_Service\s+Where\s+Name\s*=\s*'([^']*)'", RegexOptions.IgnoreCase)
-            If m.Success AndAlso File.Exists(Path.Combine(Environment.GetEnvironmentVariable("SERVICES_DIR"), m.Groups(1).Value & ".state")) Then
+            If m.Success AndAlso File.Exists(ManagementBaseObject.ServiceFile(m.Groups(1).Value, ".state")) Then
                 found.Add(New ManagementObject(m.Groups(1).Value))
             End If
             Return found
