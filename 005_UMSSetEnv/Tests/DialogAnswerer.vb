@@ -1,6 +1,6 @@
 ' Answers the modal message boxes that a handler opens: records each one's text and clicks the
 ' next of the given answers ("Yes", "No", "OK"). An answer that is an Action(Of Form) is handed
-' the open modal dialog of the program instead.
+' the open modal dialog of the program instead. A message beyond the answers is recorded and closed.
 Friend Class DialogAnswerer
     Implements IDisposable
 
@@ -22,7 +22,14 @@ Friend Class DialogAnswerer
         Next
         For Each f As Form In forms
             Dim text As Reflection.FieldInfo = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-            If answers.Count = 0 Then Exit For
+            If answers.Count = 0 Then
+                ' A message that no answer was given for is recorded and closed, so the test fails
+                ' on what it saw instead of waiting.
+                If text Is Nothing Then Continue For
+                Seen.Add(CStr(text.GetValue(f)))
+                f.Close()
+                Exit For
+            End If
             If TypeOf answers.Peek() Is Action(Of Form) Then
                 If text IsNot Nothing OrElse Not f.Modal Then Continue For
                 ' Run after this tick: a message box that the action opens needs the timer.

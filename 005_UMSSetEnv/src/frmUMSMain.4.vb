@@ -287,9 +287,8 @@ Partial Friend Class frmUMSMain
             MsgBox("There is no system.properies file.", MsgBoxStyle.Information, "Information")
         End Try
 
-        ' Windows paths ignore case, so this matches the .tmp name above; the call does not throw
-        ' when the file is absent.
-        File.Delete(Me.AppPath & "\ums\www\WEB-INF\classes\System.properties.tmp")
+        ' The call does not throw when the file is absent.
+        File.Delete(Me.AppPath & "\ums\www\WEB-INF\classes\system.properties.tmp")
 
     End Sub
 

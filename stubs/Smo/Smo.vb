@@ -1,6 +1,7 @@
 ' Stand-in for SQL Server Management Objects (the real package needs a SQL Server): the backup
-' as UMSSetEnv calls it, over MariaDB. SqlBackup writes mariadb-dump's output for the database
-' into each device file through the framework's file API.
+' as UMSSetEnv calls it, over MariaDB. SqlBackup has mariadb-dump write the database into each
+' device file, at the device's full path as written: Mono's File.Move, which the program uses
+' next, looks a relative name such as C:\temp\x.bkp up that way, without MONO_IOMAP's mapping.
 Imports System.Diagnostics
 Imports System.IO
 
@@ -66,18 +67,15 @@ Namespace Microsoft.SqlServer.Management.Smo
         Public BackupSetDescription As String
 
         Public Sub SqlBackup(ByVal srv As Server)
-            Dim info As New ProcessStartInfo("mariadb-dump", "-h " & If(Environment.GetEnvironmentVariable("MYSQL_HOST"), "localhost") & _
-                " -u " & srv.ConnectionContext.Login & " -p" & srv.ConnectionContext.Password & " " & Database)
-            info.UseShellExecute = False
-            info.RedirectStandardOutput = True
-            Dim dump As String
-            Using p As Process = Process.Start(info)
-                dump = p.StandardOutput.ReadToEnd()
-                p.WaitForExit()
-                If p.ExitCode <> 0 Then Throw New IOException("mariadb-dump failed: " & p.ExitCode)
-            End Using
             For Each device As String In Devices
-                File.WriteAllText(device, dump)
+                Dim info As New ProcessStartInfo("mariadb-dump", "-h " & If(Environment.GetEnvironmentVariable("MYSQL_HOST"), "localhost") & _
+                    " -u " & srv.ConnectionContext.Login & " -p" & srv.ConnectionContext.Password & _
+                    " ""--result-file=" & Path.GetFullPath(device) & """ " & Database)
+                info.UseShellExecute = False
+                Using p As Process = Process.Start(info)
+                    p.WaitForExit()
+                    If p.ExitCode <> 0 Then Throw New IOException("mariadb-dump failed: " & p.ExitCode)
+                End Using
             Next
         End Sub
     End Class

@@ -1,0 +1,2 @@
+-- Greek: the TTS engine has no voice for it, so the system's default TTS language and
+-- voice stay as they are.

@@ -1,0 +1,2 @@
+-- Resets the messages. They are the files of ums\userdata\voicemail and email, which the program
+-- empties itself; no table that the program uses holds them.

@@ -1,0 +1,2 @@
+-- Resets the block data: no extension keeps a block setting.
+UPDATE EXTENSION SET blocked_number = 0;

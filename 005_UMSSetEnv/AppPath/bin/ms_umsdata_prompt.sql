@@ -1,0 +1,2 @@
+-- Resets the prompts. They are the files of ums\userdata\ann, fax and ums\defdata, which the
+-- program rebuilds itself; no table that the program uses holds them.
