@@ -30,7 +30,17 @@ printf 'exchange.local\tuser@example.com;EXCHANGE\\user\tsecret word\n' > "$RUN_
 export WIN_INI="$RUN_DIR/win.ini" LOGON_USERS="$RUN_DIR/logon_users" EXCHANGE_USERS="$RUN_DIR/exchange_users"
 export SERVICES_DIR="$RUN_DIR/services" PATH="$root/stubs/bin:$PATH"
 export LD_LIBRARY_PATH="$here/src/bin/Debug/net48${LD_LIBRARY_PATH:+:$LD_LIBRARY_PATH}"
+# The TTS engine's voices, as SetExistVoice looks them up; American English (Tom), Australian
+# English (Lee) and French (Sebastien) are not installed.
+voices="American English (Jennifer)|American English (Jill)|British English (Daniel)|British English (Emily)"
+voices+="|Australian English (Karen)|Indian English (Sangeeta)|Mexican Spanish (Javier)|Mexican Spanish (Paulina)"
+voices+="|Spanish (Isabel)|French (Virginie)|Canadian French (Felix)|Canadian French (Julie)|Dutch (Claire)"
+voices+="|Belgian Dutch (Ellen)|Portuguese (Madalena)|Brazilian Portuguese  (Raquel)|Hong Kong Cantonese B5 (Sin-Ji)"
+voices+="|Mandarin Chinese B5 (Mei-Ling)|German (Steffi)|Italian (Silvia)|Danish (Nanna)|Swedish (Ingrid)"
+voices+="|Norwegian (Nora)|Polish (Agata)|Russian (Katerina)|Japanese (Kyoko)|Korean (Narae)|Basque (Arantxa)"
 csharp -e "var lm = Microsoft.Win32.Registry.LocalMachine;
   lm.CreateSubKey(@\"SOFTWARE\\ScanSoft\\RealSpeak 4.0\").SetValue(\"InstallPath\", \"$RUN_DIR/realspeak\");
+  lm.DeleteSubKeyTree(@\"SOFTWARE\\ScanSoft\\RealSpeak 4.0\\Language Resources\", false);
+  foreach (var voice in \"$voices\".Split('|')) lm.CreateSubKey(@\"SOFTWARE\\ScanSoft\\RealSpeak 4.0\\Language Resources\\\" + voice);
   lm.CreateSubKey(@\"SOFTWARE\\Microsoft\\Microsoft SQL Server\\90\").SetValue(\"VerSpecificRootDir\", \"$RUN_DIR/sqlserver\");
   lm.CreateSubKey(@\"SOFTWARE\\Apache Software Foundation\\Tomcat\\5.5\").SetValue(\"InstallPath\", \"$RUN_DIR/tomcat\");" >/dev/null

@@ -378,13 +378,13 @@ Partial Friend Class frmUMSMain
                 End If
                 ListVoice2.Items.Remove(tStr)
                 ' ODBC binds "?" markers by position, so the language must be added before the
-                ' voice whatever the parameter names say. Rows are matched in the derived form,
-                ' such as language "Brazilian Portuguese" and voice "(Raquel)".
+                ' voice whatever the parameter names say. Rows are matched in the form
+                ' CBVoiceSave_Click stores, such as language "Brazilian Portuguese" and voice "Raquel".
                 sql = "DELETE FROM TTS_LANG where language = ? and voice = ?"
                 Try
                     Dim okCommand As Odbc.OdbcCommand = New Odbc.OdbcCommand(sql, conn)
-                    okCommand.Parameters.AddWithValue("@language", lang1)
-                    okCommand.Parameters.AddWithValue("@voice", lang2)
+                    okCommand.Parameters.AddWithValue("@language", If(lang1 = "Hong Kong Cantonese", "Hong Kong-Cantonese", lang1))
+                    okCommand.Parameters.AddWithValue("@voice", lang2.Substring(1, Len(lang2) - 2))
                     Dim rsCommand As Odbc.OdbcDataReader = okCommand.ExecuteReader
                     rsCommand.Close()
                 Catch eX As Exception
