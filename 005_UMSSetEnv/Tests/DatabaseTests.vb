@@ -16,14 +16,6 @@ Public Class DatabaseTests
         Environment.CurrentDirectory = Environment.GetEnvironmentVariable("RUN_DIR")
     End Sub
 
-    Private Shared Function OpenTab() As frmUMSMain
-        Dim main As New frmUMSMain
-        main.AppPath = AppPath
-        main.Show()
-        main.SSTab1.SelectedIndex = 2
-        Return main
-    End Function
-
     Private Shared Function LogIn(ByVal password As String) As Action(Of Form)
         Return Sub(dialog As Form)
                    CType(dialog, frmLogin).txtPassword.Text = password
@@ -72,7 +64,7 @@ Public Class DatabaseTests
     <Fact>
     Public Sub ExecuteEndsWithNothingChangedWhenRefused()
         File.WriteAllText(StateFile, "Running")
-        Using main As frmUMSMain = OpenTab()
+        Using main As frmUMSMain = StartTests.OpenMain(2)
             Assert.Equal({AreYouSure}, RunReset(main, main.OpBlock, "No"))
             Assert.Equal({AreYouSure, MustStop}, RunReset(main, main.OpBlock, "Yes", "No"))
             Assert.Equal("Running", File.ReadAllText(StateFile).Trim())
@@ -100,7 +92,7 @@ Public Class DatabaseTests
         Execute("INSERT INTO EXTENSION (EXT_NO, blocked_number, sub_password) VALUES (?, 2, ?)", "2003", "5678")
         PutFiles("voicemail", "email", "ann", "fax", "greet", "name")
         File.WriteAllText(AppPath & "ums/defdata/old.dat", "old")
-        Using main As frmUMSMain = OpenTab()
+        Using main As frmUMSMain = StartTests.OpenMain(2)
             Assert.Equal({AreYouSure, MustStop, Done}, RunReset(main, main.OpBlock, "Yes", "Yes", LogIn("any"), "OK"))
             Assert.Equal("2001|4|4|0|4|4|1234|ann;2003|1|0|0|0|0|5678|", String.Join(";", Rows("SELECT * FROM EXTENSION ORDER BY EXT_NO")))
             Assert.Equal("Stopped", File.ReadAllText(StateFile).Trim())
@@ -134,7 +126,7 @@ Public Class DatabaseTests
         PutFiles("voicemail")
         Dim backups As String = AppPath & "dbbackup"
         If Directory.Exists(backups) Then Directory.Delete(backups, True)
-        Using main As frmUMSMain = OpenTab()
+        Using main As frmUMSMain = StartTests.OpenMain(2)
             Assert.Equal({AreYouSure, MustStop, Done}, RunReset(main, main.RBCreate, "Yes", "Yes", LogIn("any"), "OK"))
             Assert.Equal(4, Progress(main).ChkListBox1.Items.Count)
         End Using
@@ -159,7 +151,7 @@ Public Class DatabaseTests
         If Directory.Exists(backups) Then Directory.Delete(backups, True)
         Dim yes As Action(Of Form) = Sub(dialog As Form) CType(dialog, FrmDlg).btYes.PerformClick()
         Dim no As Action(Of Form) = Sub(dialog As Form) CType(dialog, FrmDlg).btNo.PerformClick()
-        Using main As frmUMSMain = OpenTab()
+        Using main As frmUMSMain = StartTests.OpenMain(2)
             AddSubscriber()
             File.WriteAllLines(properties, {"BASE_DIR=x", "WAN_IP=10.1.1.1", "WAN_CLASS=A"})
             Assert.Equal({AreYouSure, MustStop, Done}, RunReset(main, main.OpAll, "Yes", "Yes", LogIn("any"), yes, "OK"))
@@ -194,7 +186,7 @@ Public Class DatabaseTests
             New String() {"wrong", "second", "second"},
             New String() {"first", "second", "other"},
             New String() {"first", "second", "second"}}
-        Using main As frmUMSMain = OpenTab()
+        Using main As frmUMSMain = StartTests.OpenMain(2)
             Using answer As New DialogAnswerer("OK", "OK", "OK", "OK", "OK", "OK")
                 For Each attempt As String() In attempts
                     main.TxtCurPwd.Text = attempt(0)

@@ -14,10 +14,7 @@ Public Class ServiceStatusTests
     <Fact>
     Public Sub TheTabShowsTheStateAndStopsAndStartsTheService()
         File.WriteAllText(StateFile, "Running")
-        Using main As New frmUMSMain
-            main.AppPath = StartTests.AppPath
-            main.Show()
-            main.SSTab1.SelectedIndex = 4
+        Using main As frmUMSMain = StartTests.OpenMain(4)
             Assert.Equal("[ Running ]", main.LabelUMS.Text)
             Assert.Equal("Stop", main.btUMS.Text)
             Assert.True(main.Timer2.Enabled)
@@ -47,9 +44,7 @@ Public Class ServiceStatusTests
 
     <Fact>
     Public Sub ClosingAsksFirstAndNoKeepsTheWindow()
-        Dim main As New frmUMSMain
-        main.AppPath = StartTests.AppPath
-        main.Show()
+        Dim main As frmUMSMain = StartTests.OpenMain(0)
         Using answer As New DialogAnswerer("No", "Yes")
             main.Button1.PerformClick()
             Assert.True(main.Visible)

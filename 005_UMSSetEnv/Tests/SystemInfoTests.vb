@@ -12,17 +12,8 @@ Public Class SystemInfoTests
     ' Opens the window on the tab, with system.dat holding the given lines.
     Private Shared Function OpenTab(ByVal ParamArray exchangeLines() As String) As frmUMSMain
         File.WriteAllLines(SystemDat, New String() {"[MS_EXCHANGE]"}.Concat(exchangeLines))
-        Dim main As New frmUMSMain
-        main.AppPath = StartTests.AppPath
-        main.Show()
-        main.SSTab1.SelectedIndex = 1
-        Return main
+        Return StartTests.OpenMain(1)
     End Function
-
-    Private Shared Sub SelectTabAgain(ByVal main As frmUMSMain)
-        main.SSTab1.SelectedIndex = 0
-        main.SSTab1.SelectedIndex = 1
-    End Sub
 
     Private Shared Function Exchange(ByVal key As String) As String
         Return New ClsIniFile(SystemDat).GetString("MS_EXCHANGE", key, Nothing)
@@ -31,10 +22,6 @@ Public Class SystemInfoTests
     Private Shared Function ServerRows() As List(Of String)
         Return Rows("SELECT SERVER_NAME, NODE_ID, IP_ADDR, WEB_PORT, UDP_PORT, TCP_PORT FROM SME_SERVER_INFO ORDER BY SERVER_NAME")
     End Function
-
-    Private Shared Sub Click(ByVal box As CheckBox)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, New Object() {EventArgs.Empty})
-    End Sub
 
     <Fact>
     Public Sub TheTabShowsWhatWasSaved()
@@ -56,7 +43,7 @@ Public Class SystemInfoTests
             Assert.True(main.CBMcpSave.Enabled)
 
             File.WriteAllLines(SystemDat, {"[MS_EXCHANGE]", "WEBDAV=0"})
-            SelectTabAgain(main)
+            StartTests.SelectTabAgain(main)
             Assert.False(main.GroupBox3.Visible Or main.GroupBox4.Visible Or main.GroupBox5.Visible Or main.ChkWebDav.Visible)
         End Using
     End Sub
@@ -156,7 +143,7 @@ Public Class SystemInfoTests
 
             main.TBEmailLoginID.Text = ""
             main.TBEmailPwd.Text = ""
-            SelectTabAgain(main)
+            StartTests.SelectTabAgain(main)
             Assert.Equal("administrator", main.TBEmailLoginID.Text)
             Assert.Equal("secret", main.TBEmailPwd.Text)
             Assert.Equal("", main.TBDomain.Text)
@@ -209,10 +196,10 @@ Public Class SystemInfoTests
     <Fact>
     Public Sub TheWebDavBoxIsSavedAtOnceAndEnablesTheGroups()
         Using main As frmUMSMain = OpenTab("WEBDAV=1")
-            Click(main.ChkWebDav)
+            StartTests.RaiseUserEvent(main.ChkWebDav, "OnClick")
             Assert.Equal("0", Exchange("WEBDAV"))
             Assert.False(main.GroupBox3.Enabled Or main.GroupBox4.Enabled)
-            Click(main.ChkWebDav)
+            StartTests.RaiseUserEvent(main.ChkWebDav, "OnClick")
             Assert.Equal("1", Exchange("WEBDAV"))
             Assert.True(main.GroupBox3.Enabled And main.GroupBox4.Enabled)
         End Using

@@ -16,17 +16,8 @@ Public Class TtsTests
         For Each voice As Object() In voices
             Execute("INSERT INTO TTS_LANG (language, voice, default_lang) VALUES (?, ?, ?)", voice)
         Next
-        Dim main As New frmUMSMain
-        main.AppPath = StartTests.AppPath
-        main.Show()
-        main.SSTab1.SelectedIndex = 3
-        Return main
+        Return StartTests.OpenMain(3)
     End Function
-
-    Private Shared Sub SelectTabAgain(ByVal main As frmUMSMain)
-        main.SSTab1.SelectedIndex = 0
-        main.SSTab1.SelectedIndex = 3
-    End Sub
 
     Private Shared Function Items(ByVal list As ListBox) As String()
         Return list.Items.Cast(Of String)().ToArray()
@@ -41,7 +32,7 @@ Public Class TtsTests
 
     Private Shared Sub DoubleClick(ByVal list As ListBox, ByVal name As String)
         Choose(list, name)
-        GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(list, New Object() {EventArgs.Empty})
+        StartTests.RaiseUserEvent(list, "OnDoubleClick")
     End Sub
 
     Private Shared Function TtsRows() As List(Of String)
@@ -84,10 +75,10 @@ Public Class TtsTests
             Assert.Equal({"American-English Jennifer"}, Items(main.ListDefault))
             Assert.Equal({"American English|Jennifer|1", "Brazilian Portuguese|Raquel|0"}, TtsRows())
 
-            SelectTabAgain(main)
+            StartTests.SelectTabAgain(main)
             Dim lists As String()() = {Items(main.Listlang1), Items(main.ListLang2), Items(main.ListVoice1), Items(main.ListNoinstall), Items(main.ListVoice2), Items(main.ListDefault)}
             Assert.Equal({"American-English Tom", "French Sebastien"}, Items(main.ListNoinstall))
-            SelectTabAgain(main)
+            StartTests.SelectTabAgain(main)
             Assert.Equal(lists, {Items(main.Listlang1), Items(main.ListLang2), Items(main.ListVoice1), Items(main.ListNoinstall), Items(main.ListVoice2), Items(main.ListDefault)})
         End Using
     End Sub
@@ -184,7 +175,7 @@ Public Class TtsTests
             Assert.Equal({"American English|Jennifer|0", "American English|Jill|1", "German|Steffi|0"}, TtsRows())
             Assert.Equal({"u1|American English|Jill", "u2||"}, Rows("SELECT USER_ID, TTS_LANG, TTS_VOICE FROM UMS_USER ORDER BY USER_ID"))
             Assert.Equal({"American English", "Jill"}, Rows("SELECT OP_VALUE FROM SYSTEM_OPTION WHERE OP_NAME LIKE 'TTS%' ORDER BY OP_NAME"))
-            SelectTabAgain(main)
+            StartTests.SelectTabAgain(main)
             Assert.Equal({"American-English Jennifer", "American-English Jill", "German Steffi"}, Items(main.ListVoice2))
             Assert.Equal({"American-English Jill"}, Items(main.ListDefault))
 
