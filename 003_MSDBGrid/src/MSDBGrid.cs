@@ -164,7 +164,7 @@ namespace MSDBGrid
         /// </summary>
         [DispId(42)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
-        void UnboundGetRelativeBookmark([In] [MarshalAs(UnmanagedType.Struct)] ref object StartLocation, [In] int OffSet, [In] [MarshalAs(UnmanagedType.Struct)] ref object NewLocation, [In] ref int ApproximatePosition);
+        void UnboundGetRelativeBookmark([In] [MarshalAs(UnmanagedType.Struct)] ref object StartLocation, [In] int OffSet, [In] [Out] [MarshalAs(UnmanagedType.Struct)] ref object NewLocation, [In] [Out] ref int ApproximatePosition);
         
         /// <summary>
         /// Unbound mode asks the host to fill RowBuf with rows starting at StartLocation; when
@@ -338,7 +338,7 @@ namespace MSDBGrid
     /// method above.
     /// </summary>
     [ComVisible(false)]
-    public delegate void DBGridEvents_UnboundGetRelativeBookmarkEventHandler([In] [MarshalAs(UnmanagedType.Struct)] ref object StartLocation, [In] int OffSet, [In] [MarshalAs(UnmanagedType.Struct)] ref object NewLocation, [In] ref int ApproximatePosition);
+    public delegate void DBGridEvents_UnboundGetRelativeBookmarkEventHandler([In] [MarshalAs(UnmanagedType.Struct)] ref object StartLocation, [In] int OffSet, [In] [Out] [MarshalAs(UnmanagedType.Struct)] ref object NewLocation, [In] [Out] ref int ApproximatePosition);
     
     [ComVisible(false)]
     public delegate void DBGridEvents_UnboundReadDataEventHandler([MarshalAs(UnmanagedType.Interface)] RowBuffer RowBuf, [MarshalAs(UnmanagedType.Struct)] [In] ref object StartLocation, [In] bool ReadPriorRows);
