@@ -103,6 +103,8 @@ Public Class DatabaseTests
             Assert.True(IsEmpty(UserData & "voicemail") And IsEmpty(UserData & "email"))
             Assert.False(IsEmpty(UserData & "ann"))
 
+            ' A missing folder is made anew, and the later folders are still cleared.
+            Directory.Delete(UserData & "ann", True)
             Assert.Equal({AreYouSure, MustStop, Done}, RunReset(main, main.OpPrompt, "Yes", "Yes", LogIn("any"), "OK"))
             Assert.True(IsEmpty(UserData & "ann") And IsEmpty(UserData & "fax"))
             Assert.Equal({"prompt.txt"}, Directory.GetFiles(AppPath & "ums/defdata").Select(Function(f) Path.GetFileName(f)))

@@ -79,12 +79,16 @@ Public Class SystemInfoTests
             main.TxtNodeID.Text = "2"
             main.TxtMCPIP.Text = "10.0.0.1"
             main.TxtUMSIP.Text = "10.0.0.2"
+            File.Copy(Path.Combine(Environment.GetEnvironmentVariable("RUN_DIR"), "../stubs/tomcat/conf/server.xml"), TomcatDir & "/conf/server.xml", True)
+            Dim tomcatServer As String = File.ReadAllText(TomcatDir & "/conf/server.xml")
             Using answer As New DialogAnswerer("No")
                 main.CBMcpSave.PerformClick()
                 Assert.Equal(New String() {"IP-UMS Service will be stopped. Are you sure ?"}, answer.Seen.ToArray())
             End Using
             Assert.Equal("Running", File.ReadAllText(Path.Combine(ServicesDir, "IP_UMS_SERVICE.state")).Trim())
             Assert.Equal(before, ServerRows())
+            Assert.Equal(tomcatServer, File.ReadAllText(TomcatDir & "/conf/server.xml"))
+            Assert.True(main.CBMcpSave.Enabled)
         End Using
     End Sub
 
@@ -123,7 +127,30 @@ Public Class SystemInfoTests
                 Assert.Equal(New String() {"MCP information has been saved successfully."}, answer.Seen.ToArray())
             End Using
             Assert.Equal(New String() {"WAN_IP=", "BASE_DIR=" & StartTests.AppPath}, File.ReadAllLines(properties))
-            Assert.Equal(New String() {"CS|3|167772169|80|5025|5025", "MS||167772170|8080|5023|5023", "US||167772170|8080|5040|5026"}, ServerRows().ToArray())
+            Dim saved As String() = {"CS|3|167772169|80|5025|5025", "MS||167772170|8080|5023|5023", "US||167772170|8080|5040|5026"}
+            Assert.Equal(saved, ServerRows().ToArray())
+
+            ' A row that can't be written leaves the saved rows, and no success is reported.
+            main.TbUDPport.Text = ""
+            Using answer As New DialogAnswerer("OK")
+                main.CBMcpSave.PerformClick()
+                Assert.Contains("UDP_PORT", Assert.Single(answer.Seen))
+            End Using
+            Assert.Equal(saved, ServerRows().ToArray())
+            Assert.True(main.CBMcpSave.Enabled)
+
+            ' Without the run folder's server.xml, Tomcat keeps its own.
+            File.Move(StartTests.AppPath & "bin/server.xml", StartTests.AppPath & "bin/server.xml.away")
+            Try
+                main.TbUDPport.Text = "5040"
+                Using answer As New DialogAnswerer("OK", "OK")
+                    main.CBMcpSave.PerformClick()
+                    Assert.Equal("MCP information has been saved successfully.", answer.Seen.Last())
+                End Using
+                Assert.True(File.Exists(TomcatDir & "/conf/server.xml"))
+            Finally
+                File.Move(StartTests.AppPath & "bin/server.xml.away", StartTests.AppPath & "bin/server.xml")
+            End Try
         End Using
     End Sub
 
@@ -180,14 +207,14 @@ Public Class SystemInfoTests
             main.CBLogonFormat.Checked = True
             Using answer As New DialogAnswerer("OK", "OK")
                 main.ButtonLANSetting.PerformClick()
-                Assert.Equal({"1", "proxy:8080", "1", "1", "1", "mail.local", "0"}, {Exchange("USE_PROXY"), Exchange("PROXY_SETTING"), Exchange("USE_SSL"), Exchange("IGNORE_CERT"), Exchange("USE_FBA"), Exchange("EXCHANGE_SERVER"), Exchange("IDTYPE")})
+                Assert.Equal({"1", "proxy:8080", "1", "0", "1", "mail.local", "0"}, {Exchange("USE_PROXY"), Exchange("PROXY_SETTING"), Exchange("USE_SSL"), Exchange("IGNORE_CERT"), Exchange("USE_FBA"), Exchange("EXCHANGE_SERVER"), Exchange("IDTYPE")})
 
                 main.CheckBoxUseProxy.Checked = False
                 main.CheckHttps.Checked = False
                 main.CHKFBA.Checked = False
                 main.CBLogonFormat.Checked = False
                 main.ButtonLANSetting.PerformClick()
-                Assert.Equal({"0", "", "0", "1", "0", "mail.local", "1"}, {Exchange("USE_PROXY"), Exchange("PROXY_SETTING"), Exchange("USE_SSL"), Exchange("IGNORE_CERT"), Exchange("USE_FBA"), Exchange("EXCHANGE_SERVER"), Exchange("IDTYPE")})
+                Assert.Equal({"0", "", "0", "0", "0", "mail.local", "1"}, {Exchange("USE_PROXY"), Exchange("PROXY_SETTING"), Exchange("USE_SSL"), Exchange("IGNORE_CERT"), Exchange("USE_FBA"), Exchange("EXCHANGE_SERVER"), Exchange("IDTYPE")})
                 Assert.Equal(New String() {"Lan&Security information has been saved successfully.", "Lan&Security information has been saved successfully."}, answer.Seen.ToArray())
             End Using
         End Using

@@ -185,7 +185,7 @@ Public Class TtsTests
                 main.CBVoiceSave.PerformClick()
                 Assert.Equal({"Please select default language."}, answer.Seen)
             End Using
-            Assert.Equal({"American English|Jennifer|0", "German|Steffi|0"}, TtsRows())
+            Assert.Equal({"American English|Jennifer|0", "American English|Jill|1", "German|Steffi|0"}, TtsRows())
             Assert.Equal({"American English", "Jill"}, Rows("SELECT OP_VALUE FROM SYSTEM_OPTION WHERE OP_NAME LIKE 'TTS%' ORDER BY OP_NAME"))
         End Using
     End Sub

@@ -66,8 +66,8 @@ Module Module1
 		frm.Text = LoadResString(CShort(frm.Tag))
 		
 		fnt = frm.Font
-		fnt.Name = LoadResString(20)
-		fnt.Size = CShort(LoadResString(21))
+		' A Font can't be changed, so the resource's name and size make a new one.
+		fnt = New System.Drawing.Font(CStr(LoadResString(20)), CSng(LoadResString(21)))
 		
 		For	Each ctl In frm.Controls
 			ctl.Font = fnt

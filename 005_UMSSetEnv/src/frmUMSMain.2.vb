@@ -83,6 +83,7 @@ Partial Friend Class frmUMSMain
                 tTaskRegistry = Registry.LocalMachine.OpenSubKey("SOFTWARE\\ScanSoft\\RealSpeak 4.0", False)
                 Try
                     MCPDir = tTaskRegistry.GetValue("InstallPath", "Nothing")
+                    tTaskRegistry.Close()
                 Catch ex As Exception
                     MsgBox("TTS Engine was not installed.", MsgBoxStyle.Exclamation, "Warning")
                     CBLangSave.Enabled = False

@@ -228,10 +228,9 @@ Partial Friend Class frmUMSMain
 
 		Try
 			If Len(sSavePath1) And System.IO.File.Exists(sSavePath1) Then
-				System.IO.File.Delete(sSavePath1)
-				System.IO.File.Copy(AppPath & "bin\server.xml", TomcatPath & "\conf\server.xml")
-				System.IO.File.Delete(sSavePath2)
-				System.IO.File.Copy(AppPath & "bin\web.xml", TomcatPath & "\conf\web.xml")
+				' Copied over the old files, so a source that can't be copied leaves them in place.
+				System.IO.File.Copy(AppPath & "bin\server.xml", TomcatPath & "\conf\server.xml", True)
+				System.IO.File.Copy(AppPath & "bin\web.xml", TomcatPath & "\conf\web.xml", True)
 
 				If System.IO.File.Exists(sSavePath3) Then
 				Else
@@ -395,10 +394,6 @@ Partial Friend Class frmUMSMain
 			Exit Sub
 		End If
 
-		' Setting the MCP resource options.
-		CBMcpSave.Enabled = False
-		Call SetServerXML()
-		UpdateInfo()
 		showstatus()
 
 		If LabelUMS.Text = "[ Running ]" Then
@@ -410,13 +405,24 @@ Partial Friend Class frmUMSMain
 			Call StopService()
 		End If
 
+		' Setting the MCP resource options.
+		CBMcpSave.Enabled = False
+		Call SetServerXML()
+		UpdateInfo()
+
+		' The rows are replaced in one transaction: a failed statement rolls them back and ends
+		' the save without the success message.
+		Dim trans As OdbcTransaction = conn.BeginTransaction()
 		sUmssIns = "DELETE FROM SME_SERVER_INFO"
 		Try
-			Dim cmd As OdbcCommand = New OdbcCommand(sUmssIns, conn)
+			Dim cmd As OdbcCommand = New OdbcCommand(sUmssIns, conn, trans)
 			Dim query As OdbcDataReader = cmd.ExecuteReader
 			query.Close()
 		Catch ex As OdbcException
+			trans.Rollback()
 			MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Warning")
+			CBMcpSave.Enabled = True
+			Exit Sub
 		Finally
 
 		End Try
@@ -428,12 +434,15 @@ Partial Friend Class frmUMSMain
 		"UDP_PORT,TCP_PORT)  VALUES ('CS', ?, " & _
 		LongIP & ",80, 5025 ,5025) "
 		Try
-			Dim cmd As OdbcCommand = New OdbcCommand(sUmssIns, conn)
+			Dim cmd As OdbcCommand = New OdbcCommand(sUmssIns, conn, trans)
 			cmd.Parameters.AddWithValue("NODE_ID", Me.TxtNodeID.Text)
 			Dim query As OdbcDataReader = cmd.ExecuteReader
 			query.Close()
 		Catch ex As OdbcException
+			trans.Rollback()
 			MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Warning")
+			CBMcpSave.Enabled = True
+			Exit Sub
 		Finally
 
 		End Try
@@ -448,13 +457,17 @@ Partial Friend Class frmUMSMain
 			sUmssIns = "INSERT INTO SME_SERVER_INFO " & _
 			"(SERVER_NAME, NODE_ID, IP_ADDR, WEB_PORT, " & _
 			"UDP_PORT,TCP_PORT)  VALUES ('US','', " & _
-			LongIP & ",8080," & sUDP & ",5026) "
+			LongIP & ",8080, ? ,5026) "
 			Try
-				Dim cmd As OdbcCommand = New OdbcCommand(sUmssIns, conn)
+				Dim cmd As OdbcCommand = New OdbcCommand(sUmssIns, conn, trans)
+				cmd.Parameters.AddWithValue("UDP_PORT", sUDP)
 				Dim query As OdbcDataReader = cmd.ExecuteReader
 				query.Close()
 			Catch ex As OdbcException
+				trans.Rollback()
 				MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Warning")
+				CBMcpSave.Enabled = True
+				Exit Sub
 			Finally
 
 			End Try
@@ -464,16 +477,20 @@ Partial Friend Class frmUMSMain
 			"UDP_PORT,TCP_PORT)  VALUES ('MS','', " & _
 			LongIP & ",8080, 5023,5023) "
 			Try
-				Dim cmd As OdbcCommand = New OdbcCommand(sUmssIns, conn)
+				Dim cmd As OdbcCommand = New OdbcCommand(sUmssIns, conn, trans)
 				Dim query As OdbcDataReader = cmd.ExecuteReader
 				query.Close()
 			Catch ex As OdbcException
+				trans.Rollback()
 				MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Warning")
+				CBMcpSave.Enabled = True
+				Exit Sub
 			Finally
 
 			End Try
 		End If
 
+		trans.Commit()
 		MsgBox("MCP information has been saved successfully.", MsgBoxStyle.Information, "Information")
 		Me.TxtUMSIP.ForeColor = SystemColors.WindowText
 

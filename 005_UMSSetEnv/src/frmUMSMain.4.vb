@@ -27,6 +27,12 @@ Partial Friend Class frmUMSMain
         Dim i, j, n As Integer
         Dim sp As Integer
 
+        ' Checked before TTS_LANG is rewritten, so leaving here keeps the stored rows.
+        If ListDefault.Items.Count = 0 Then
+            MsgBox("Please select default language.", MsgBoxStyle.Information, "Information")
+            Exit Sub
+        End If
+
         ' Every row is removed before the list is written back, so an empty ListVoice2 leaves
         ' TTS_LANG empty.
         str = "DELETE FROM TTS_LANG"
@@ -76,12 +82,6 @@ Partial Friend Class frmUMSMain
             End Try
         Next i
 
-        ' This check runs after TTS_LANG has been rewritten, so leaving here keeps the new rows
-        ' with default_lang = 0 and no user or system defaults changed.
-        If ListDefault.Items.Count = 0 Then
-            MsgBox("Please select default language.", MsgBoxStyle.Information, "Information")
-            Exit Sub
-        End If
         ' Only the first item of ListDefault is used.
         language = ListDefault.Items.Item(0)
 
@@ -323,8 +323,8 @@ Partial Friend Class frmUMSMain
             .LoginSecure = False
             .ServerInstance = Instancename & "\SQLEXPRESS"
             .DatabaseName = "IP_UMS"
-            .Login = "ums"
-            .Password = "YOUR_PASSWORD"
+            .Login = My.Settings.UmsLogin
+            .Password = My.Settings.UmsPassword
         End With
 
         ServerConnectioninfo.Connect()
@@ -530,13 +530,12 @@ Partial Friend Class frmUMSMain
         ' delete msg from ms
         Try
             Dim path1 As String = Me.AppPath & "\ums\userdata\voicemail"
-            ' Directory.Delete throws if the folder is missing, which skips the remaining folder
-            ' steps, but the SQL script below still runs.
-            Directory.Delete(path1, True)
+            ' A missing folder is only created.
+            If Directory.Exists(path1) Then Directory.Delete(path1, True)
             Directory.CreateDirectory(Me.AppPath & "\ums\userdata\voicemail")
 
             path1 = Me.AppPath & "\ums\userdata\email"
-            Directory.Delete(path1, True)
+            If Directory.Exists(path1) Then Directory.Delete(path1, True)
             Directory.CreateDirectory(Me.AppPath & "\ums\userdata\email")
 
         Catch ex As Exception
@@ -551,15 +550,15 @@ Partial Friend Class frmUMSMain
 
         Try
             Dim path1 As String = Me.AppPath & "\ums\userdata\ann"
-            Directory.Delete(path1, True)
+            If Directory.Exists(path1) Then Directory.Delete(path1, True)
             Directory.CreateDirectory(Me.AppPath & "\ums\userdata\ann")
 
             path1 = Me.AppPath & "\ums\userdata\fax"
-            Directory.Delete(path1, True)
+            If Directory.Exists(path1) Then Directory.Delete(path1, True)
             Directory.CreateDirectory(Me.AppPath & "\ums\userdata\fax")
 
             path1 = Me.AppPath & "\ums\defdata"
-            Directory.Delete(path1, True)
+            If Directory.Exists(path1) Then Directory.Delete(path1, True)
             Directory.CreateDirectory(Me.AppPath & "\ums\defdata")
 
         Catch ex As Exception
@@ -639,11 +638,11 @@ Partial Friend Class frmUMSMain
         ' delete Greeting data
         Try
             Dim path1 As String = Me.AppPath & "\ums\userdata\greet"
-            Directory.Delete(path1, True)
+            If Directory.Exists(path1) Then Directory.Delete(path1, True)
             Directory.CreateDirectory(Me.AppPath & "\ums\userdata\greet")
 
             path1 = Me.AppPath & "\ums\userdata\name"
-            Directory.Delete(path1, True)
+            If Directory.Exists(path1) Then Directory.Delete(path1, True)
             Directory.CreateDirectory(Me.AppPath & "\ums\userdata\name")
 
         Catch ex As Exception
@@ -689,9 +688,11 @@ Partial Friend Class frmUMSMain
 
         Try
             Application.DoEvents()
-            ' The script path is quoted so paths with spaces pass to osql as one argument.
-            sqlver = "osql.exe -U ums -P YOUR_PASSWORD -S " & instancename & "\SQLEXPRESS -d IP_UMS -i " & """" & strSQLfile & """"
-            strsql = "osql.exe -U ums -P YOUR_PASSWORD -S " & instancename & "\SQLEXPRESS -d IP_UMS -i " & """" & strSQLfile & """"
+            ' The script path is quoted so paths with spaces pass to osql as one argument. The
+            ' password reaches osql through OSQLPASSWORD, not on its command line.
+            Environment.SetEnvironmentVariable("OSQLPASSWORD", My.Settings.UmsPassword)
+            sqlver = "osql.exe -U " & My.Settings.UmsLogin & " -S " & instancename & "\SQLEXPRESS -d IP_UMS -i " & """" & strSQLfile & """"
+            strsql = "osql.exe -U " & My.Settings.UmsLogin & " -S " & instancename & "\SQLEXPRESS -d IP_UMS -i " & """" & strSQLfile & """"
             ' With Wait set to True this blocks until osql exits. Errors inside the script do not
             ' raise here; only a failure to start the process reaches the handler.
             Dim retVal As Double = Microsoft.VisualBasic.Interaction.Shell(strsql, AppWinStyle.MinimizedFocus, True)

@@ -94,13 +94,13 @@ Partial Friend Class frmUMSMain
 
 		Try
 			Dim command As New Odbc.OdbcCommand(szCommand, conn)
-			' Errors from running the statement are swallowed here, so only errors from building
-			' the command reach the outer Catch.
+			' Errors from running the statement are passed on to the outer Catch, so a stage left
+			' from an earlier run does not end polling at once.
 			Try
 				Dim reader As Odbc.OdbcDataReader = command.ExecuteReader()
 				reader.Close()
 			Catch e As Exception
-
+				Throw
 			End Try
 		Catch oExcept As Odbc.OdbcException
 			Timer1.Stop()
@@ -342,9 +342,9 @@ Partial Friend Class frmUMSMain
 		ClsIni.WriteString("MS_EXCHANGE", "PROXY_SETTING", proxyaddr)
 
 		' IGNORE_CERT is written only when HTTPS is on, so turning HTTPS off leaves the earlier
-		' value in place.
+		' value in place. It is 0: the server's certificate is checked.
 		If CheckHttps.Checked Then
-			ClsIni.WriteString("MS_EXCHANGE", "IGNORE_CERT", "1")
+			ClsIni.WriteString("MS_EXCHANGE", "IGNORE_CERT", "0")
 			ClsIni.WriteString("MS_EXCHANGE", "USE_SSL", "1")
 		Else
 			ClsIni.WriteString("MS_EXCHANGE", "USE_SSL", "0")
@@ -495,7 +495,7 @@ Partial Friend Class frmUMSMain
 
 			' Values typed by the user pass through QuoteArgument, so spaces and quotes in the
 			' address, ID, password or proxy stay inside one argument each.
-			startinfo.Arguments = "  0 " & QuoteArgument(exchangeAddr) & " " & QuoteArgument(exchangeID) & " " & QuoteArgument(exchangePwd) & " " & useSSL & " " & fba & logonType & " " & configuerUseProxy & " " & QuoteArgument(Me.TextBoxProxyAddr.Text) & " "
+			startinfo.Arguments = "  0 " & QuoteArgument(exchangeAddr) & " " & QuoteArgument(exchangeID) & " " & QuoteArgument(exchangePwd) & " " & useSSL & " " & fba & " " & logonType & " " & configuerUseProxy & " " & QuoteArgument(Me.TextBoxProxyAddr.Text) & " "
 			Try
 				p = System.Diagnostics.Process.Start(startinfo)
 				' Waits at most 10 * 60 * 1000 = 600,000 ms, which is 10 minutes. If the process

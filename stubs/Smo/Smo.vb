@@ -69,9 +69,10 @@ Namespace Microsoft.SqlServer.Management.Smo
         Public Sub SqlBackup(ByVal srv As Server)
             For Each device As String In Devices
                 Dim info As New ProcessStartInfo("mariadb-dump", "-h " & If(Environment.GetEnvironmentVariable("MYSQL_HOST"), "localhost") & _
-                    " -u " & srv.ConnectionContext.Login & " -p" & srv.ConnectionContext.Password & _
+                    " -u " & srv.ConnectionContext.Login & _
                     " ""--result-file=" & Path.GetFullPath(device) & """ " & Database)
                 info.UseShellExecute = False
+                info.EnvironmentVariables("MYSQL_PWD") = srv.ConnectionContext.Password
                 Using p As Process = Process.Start(info)
                     p.WaitForExit()
                     If p.ExitCode <> 0 Then Throw New IOException("mariadb-dump failed: " & p.ExitCode)

@@ -22,6 +22,23 @@ Namespace My
                 Return CType(Me("UmsOdbc"), String)
             End Get
         End Property
+
+        ''' <summary>The database account that osql and the backup sign in with.</summary>
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("ums")> _
+        Public ReadOnly Property UmsLogin() As String
+            Get
+                Return CType(Me("UmsLogin"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("YOUR_PASSWORD")> _
+        Public ReadOnly Property UmsPassword() As String
+            Get
+                Return CType(Me("UmsPassword"), String)
+            End Get
+        End Property
     End Class
 
     <Global.Microsoft.VisualBasic.HideModuleNameAttribute()> _
