@@ -12,6 +12,8 @@ Module Module1
 	
 	Public Declare Function LogonUserA Lib "advapi32" (ByVal lpszUsername As String, ByVal lpszDomain As String, ByVal lpszPassword As String, ByVal dwLogonType As Integer, ByVal dwLogonProvider As Integer, ByRef phToken As IntPtr) As Integer
 	
+	Public Declare Function CloseHandle Lib "kernel32" (ByVal hObject As IntPtr) As Integer
+	
 	' The dotted address as one number, a*16777216 + b*65536 + c*256 + d, as text for the SQL
 	' it is joined into.
 	Function MkIP2Long(ByVal sIP As String) As String

@@ -431,6 +431,7 @@ Partial Friend Class frmUMSMain
 		ret = LogonUserA(email, domain, pwd, LOGON32_LOGON_INTERACTIVE, 0, retToken)
 
 		If ret Then
+			CloseHandle(retToken)
 			MsgBox("Windows login information is correct")
 		Else
 			MsgBox("Windows login information is not correct. Code=" & Err.LastDllError)

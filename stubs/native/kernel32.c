@@ -1,6 +1,7 @@
 /* Stand-in for kernel32's GetProfileStringA: reads "[section] key=value" from the INI file
  * that the environment variable WIN_INI names (Windows' win.ini). Sections and keys match
- * without regard to case; the default is returned where either is missing. */
+ * without regard to case; the default is returned where either is missing. And for its
+ * CloseHandle, which releases the sign-in stand-in's tokens (they hold nothing). */
 #include <stdio.h>
 #include <stdlib.h>
 #include <string.h>
@@ -49,4 +50,9 @@ int GetProfileStringA(const char *app, const char *key, const char *def, char *r
     memcpy(ret, value, n);
     ret[n] = '\0';
     return n;
+}
+
+int CloseHandle(void *handle)
+{
+    return handle != NULL;
 }
