@@ -229,8 +229,8 @@ Partial Friend Class frmUMSMain
 		Try
 			If Len(sSavePath1) And System.IO.File.Exists(sSavePath1) Then
 				' Copied over the old files, so a source that can't be copied leaves them in place.
-				System.IO.File.Copy(AppPath & "bin\server.xml", TomcatPath & "\conf\server.xml", True)
-				System.IO.File.Copy(AppPath & "bin\web.xml", TomcatPath & "\conf\web.xml", True)
+				System.IO.File.Copy(AppPath & "bin\server.xml", sSavePath1, True)
+				System.IO.File.Copy(AppPath & "bin\web.xml", sSavePath2, True)
 
 				If System.IO.File.Exists(sSavePath3) Then
 				Else
