@@ -16,12 +16,12 @@ Partial Public Class FrmDlg
     ''' </summary>
     Public OK As Boolean = False
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btNo.Click
+    Private Sub btNo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btNo.Click
         OK = False
         Me.Close()
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btYes.Click
+    Private Sub btYes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btYes.Click
         OK = True
         Me.Close()
     End Sub

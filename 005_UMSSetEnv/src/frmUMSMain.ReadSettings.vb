@@ -40,8 +40,8 @@ Partial Friend Class frmUMSMain
 			End Sub, "US")
 	End Sub
 
-	' The Windows logon fields as Button2_Click stores them, and the LAN & security and WebDAV
-	' controls as ButtonLANSetting_Click and ChkWebDav_Click store them.
+	' The Windows logon fields as BTSaveEmailAccount_Click stores them, and the LAN & security
+	' and WebDAV controls as ButtonLANSetting_Click and ChkWebDav_Click store them.
 	Private Sub GetEmailAccount()
 		Dim ClsIni As New ClsIniFile(AppPath & "\ums\bin\system.dat")
 		TBEmailLoginID.Text = DecodeValue(ClsIni.GetString("MS_EXCHANGE", "ASLOGIN", ""))

@@ -112,7 +112,7 @@ Partial Friend Class frmUMSMain
 
 		End Try
 	End Sub
-	Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtMCP.Click
+	Private Sub BtMCP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtMCP.Click
 		Dim i As Integer
 		Dim iRet As MsgBoxResult
 		If BtMCP.Text = "Start" Then
@@ -279,7 +279,7 @@ Partial Friend Class frmUMSMain
 
 	End Sub
 
-	Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTSaveEmailAccount.Click
+	Private Sub BTSaveEmailAccount_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTSaveEmailAccount.Click
 		Dim ClsIni As New ClsIniFile(AppPath & "\ums\bin\system.dat")
 		Dim sEncString As String
 		Dim pDestString As New StringBuilder(1024)
