@@ -12,7 +12,7 @@ Partial Friend Class frmUMSMain
     Private Sub SSTab1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SSTab1.SelectedIndexChanged
         ' These names must match the Case labels below and the lines stored in the language file
         ' exactly. A stored name that differs is neither removed from this list nor given voices.
-        Dim English() As String = New String() {"American-English", "British-English", "Australian-English", "Indian-English", "Mexican-Spanish", "Castilian-Spanish", "French", "Canadian-French", "Netherlands-Dutch","Belgian-Dutch", "Portuguese", "Brazilian-Portuguese", "Hong Kong-Cantonese", "Mandarin-Chinese", "German", "Italian", "Danish", "Swedish", "Norwegian", "Polish", "Russian", "Japanese", "Korean", "Basque"}
+        Dim languages() As String = New String() {"American-English", "British-English", "Australian-English", "Indian-English", "Mexican-Spanish", "Castilian-Spanish", "French", "Canadian-French", "Netherlands-Dutch","Belgian-Dutch", "Portuguese", "Brazilian-Portuguese", "Hong Kong-Cantonese", "Mandarin-Chinese", "German", "Italian", "Danish", "Swedish", "Norwegian", "Polish", "Russian", "Japanese", "Korean", "Basque"}
         Dim ameng As String() = New String() {"American-English Jennifer", "American-English Jill", "American-English Tom"}
         Dim british As String() = New String() {"British-English Daniel", "British-English Emily"}
         Dim aus As String() = New String() {"Australian-English Karen", "Australian-English Lee"}
@@ -25,8 +25,8 @@ Partial Friend Class frmUMSMain
         Dim beldut As String() = New String() {"Belgian-Dutch Ellen"}
         Dim port As String() = New String() {"Portuguese Madalena"}
         Dim brazport As String() = New String() {"Brazilian-Portuguese Raquel"}
-        Dim hntone As String() = New String() {"Hong Kong-Cantonese Sin-Ji"}
-        Dim manchine As String() = New String() {"Mandarin-Chinese Mei-Ling"}
+        Dim cantonese As String() = New String() {"Hong Kong-Cantonese Sin-Ji"}
+        Dim mandarin As String() = New String() {"Mandarin-Chinese Mei-Ling"}
         Dim german As String() = New String() {"German Steffi"}
         Dim italian As String() = New String() {"Italian Silvia"}
         Dim danish As String() = New String() {"Danish Nanna"}
@@ -91,7 +91,7 @@ Partial Friend Class frmUMSMain
                 End Try
 
                 Listlang1.Items.Clear()
-                Listlang1.Items.AddRange(English)
+                Listlang1.Items.AddRange(languages)
 
                 Try
                     fexist = File.Exists(AppPath & "\bin\language")
@@ -151,9 +151,9 @@ Partial Friend Class frmUMSMain
                             Case "Brazilian-Portuguese"
                                 ListVoice1.Items.AddRange(brazport)
                             Case "Hong Kong-Cantonese"
-                                ListVoice1.Items.AddRange(hntone)
+                                ListVoice1.Items.AddRange(cantonese)
                             Case "Mandarin-Chinese"
-                                ListVoice1.Items.AddRange(manchine)
+                                ListVoice1.Items.AddRange(mandarin)
                             Case "German"
                                 ListVoice1.Items.AddRange(german)
                             Case "Italian"
@@ -213,7 +213,6 @@ Partial Friend Class frmUMSMain
 
         moSearch.Dispose()
         moSearch = Nothing
-        moSearch = Nothing
 
         ' Compares against the exact text built above, so any state other than "Running" offers
         ' Start.
@@ -234,8 +233,6 @@ Partial Friend Class frmUMSMain
         Dim tStr As String
         Dim tPos As Integer
         Dim tLocation As Integer = 0
-        Dim tStr2 As String
-        Dim ii As Integer
         Dim tTaskPath As String = ""
 
         ' Only the presence of the engine key matters here. The install path read from it is not
@@ -318,8 +315,6 @@ Partial Friend Class frmUMSMain
         Dim tStr As String
         Dim tPos As Integer
         Dim tLocation As Integer = 0
-        Dim tStr2 As String
-        Dim ii As Integer
         Dim tTaskPath As String = ""
 
         tTaskRegistry = Registry.LocalMachine.OpenSubKey("SOFTWARE\\ScanSoft\\RealSpeak 4.0", False)
@@ -416,8 +411,8 @@ Partial Friend Class frmUMSMain
         Dim beldut As String() = New String() {"Belgian-Dutch Ellen"}
         Dim port As String() = New String() {"Portuguese Madalena"}
         Dim brazport As String() = New String() {"Brazilian-Portuguese Raquel"}
-        Dim hntone As String() = New String() {"Hong Kong-Cantonese Sin-Ji"}
-        Dim manchine As String() = New String() {"Mandarin-Chinese Mei-Ling"}
+        Dim cantonese As String() = New String() {"Hong Kong-Cantonese Sin-Ji"}
+        Dim mandarin As String() = New String() {"Mandarin-Chinese Mei-Ling"}
         Dim german As String() = New String() {"German Steffi"}
         Dim italian As String() = New String() {"Italian Silvia"}
         Dim danish As String() = New String() {"Danish Nanna"}
@@ -505,9 +500,9 @@ Partial Friend Class frmUMSMain
                 Case "Brazilian-Portuguese"
                     ListVoice1.Items.AddRange(brazport)
                 Case "Hong Kong-Cantonese"
-                    ListVoice1.Items.AddRange(hntone)
+                    ListVoice1.Items.AddRange(cantonese)
                 Case "Mandarin-Chinese"
-                    ListVoice1.Items.AddRange(manchine)
+                    ListVoice1.Items.AddRange(mandarin)
                 Case "German"
                     ListVoice1.Items.AddRange(german)
                 Case "Italian"
