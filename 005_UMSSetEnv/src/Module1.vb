@@ -67,7 +67,6 @@ Module Module1
 		
 		frm.Text = LoadResString(CShort(frm.Tag))
 		
-		fnt = frm.Font
 		' A Font can't be changed, so the resource's name and size make a new one.
 		fnt = New System.Drawing.Font(CStr(LoadResString(20)), CSng(LoadResString(21)))
 		

@@ -668,7 +668,6 @@ Partial Friend Class frmUMSMain
     Public Shared Function ExecuteSQL(ByVal strSQLfile As String) As Boolean
 
         Dim verKey As Microsoft.Win32.RegistryKey
-        Dim sqlver As String
         Dim sqlver1 As String
 
         ' Only the presence of this key is checked; without it no script runs.
@@ -691,7 +690,6 @@ Partial Friend Class frmUMSMain
             ' The script path is quoted so paths with spaces pass to osql as one argument. The
             ' password reaches osql through OSQLPASSWORD, not on its command line.
             Environment.SetEnvironmentVariable("OSQLPASSWORD", My.Settings.UmsPassword)
-            sqlver = "osql.exe -U " & My.Settings.UmsLogin & " -S " & instancename & "\SQLEXPRESS -d IP_UMS -i " & """" & strSQLfile & """"
             strsql = "osql.exe -U " & My.Settings.UmsLogin & " -S " & instancename & "\SQLEXPRESS -d IP_UMS -i " & """" & strSQLfile & """"
             ' With Wait set to True this blocks until osql exits. Errors inside the script do not
             ' raise here; only a failure to start the process reaches the handler.

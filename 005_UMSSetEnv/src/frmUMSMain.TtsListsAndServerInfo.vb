@@ -234,12 +234,12 @@ Partial Friend Class frmUMSMain
 
 				If System.IO.File.Exists(sSavePath3) Then
 				Else
-					System.IO.File.Copy(AppPath & "bin\OSMail.jar", TomcatPath & "\shared\lib\OSMail.jar")
+					System.IO.File.Copy(AppPath & "bin\OSMail.jar", sSavePath3)
 				End If
 
 				If System.IO.File.Exists(sSavePath4) Then
 				Else
-					System.IO.File.Copy(AppPath & "bin\sqljdbc.jar", TomcatPath & "\shared\lib\sqljdbc.jar")
+					System.IO.File.Copy(AppPath & "bin\sqljdbc.jar", sSavePath4)
 				End If
 
 				XmlDoc.Load(sSavePath1)
